@@ -1228,9 +1228,11 @@ Public Class frmSKKMain
 
 			' DataGrid1_CurrentCellChanged only acts while bolStopKeyFlg is True. The flag is
 			' cleared around this reset so that the handler skips its work, and then it is
-			' restored. Without this, moving to row 0 of an empty or just-reloaded grid would
-			' enable the open buttons and overwrite cmbExtSel.
-			If bolStopKeyFlg = True Then
+			' restored. Without this, moving to row 0 of a just-reloaded grid would enable the
+			' open buttons and overwrite cmbExtSel.
+			If DataTable1.Rows.Count = 0 Then
+				' An empty grid has no row 0 and is left as it is.
+			ElseIf bolStopKeyFlg = True Then
 				bolStopKeyFlg = False
 				DataGrid1.CurrentRowIndex = 0
 				bolStopKeyFlg = True
