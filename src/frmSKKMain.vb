@@ -200,6 +200,23 @@ Public Class frmSKKMain
 		ListView1.Enabled = False
 
 		DataTable1.Clear()			'データグリッドをクリア
+		Call SetGridEmpty(True)
+
+	End Sub
+
+	Private Sub SetGridEmpty(ByVal bolEmpty As Boolean)
+
+		' Mono's DataGrid (not .NET's) fails while it has no row: its check column starts as if it
+		' were editing row 0, so ending that edit when the grid loses focus throws
+		' IndexOutOfRangeException, and the current cell that it moves to while the first row is
+		' being added throws the same way and then never moves again. So while the grid is empty
+		' the check column edits no row and the current cell stays where it is. On .NET these
+		' fields do not exist and nothing is set.
+		Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+		If bolEmpty = True Then
+			GetType(DataGridBoolColumn).GetField("editing_row", flags)?.SetValue(DataGridBoolColumn1, -1)
+		End If
+		GetType(DataGrid).GetField("setting_current_cell", flags)?.SetValue(DataGrid1, bolEmpty)
 
 	End Sub
 
@@ -294,6 +311,7 @@ Public Class frmSKKMain
 			mnuSelAll.Enabled = False
 			cmdSelNotAll.Enabled = False
 			mnuSelNotAll.Enabled = False
+			Call SetGridEmpty(True)
 		End If
 
 	End Sub
@@ -307,6 +325,12 @@ Public Class frmSKKMain
 		Dim bolFindFlg As Boolean
 
 		lngGrdMAX = DataTable1.Rows.Count
+		' Mono's grid is not redrawn when a check changes, and its check column keeps showing the
+		' check that the current row had when the row was entered until that edit ends.
+		If lngGrdMAX > 0 Then
+			DataGrid1.EndEdit(DataGridBoolColumn1, DataGrid1.CurrentRowIndex, True)
+		End If
+		DataGrid1.Invalidate()
 		bolFindFlg = False
 		For lngCnt = 0 To lngGrdMAX - 1
 			If DataTable1.Rows.Item(lngCnt).Item("colbolCheck") = True Then
@@ -409,6 +433,7 @@ Public Class frmSKKMain
 						dr.Item("colstrPathFileName") = file
 
 						DataTable1.Rows.Add(dr) 'データ追加
+						Call SetGridEmpty(False)
 
 						' Following the newest row scrolls the grid during the search.
 						' CurrentCellChanged ignores this move because the flag is False.
