@@ -635,7 +635,7 @@ Public Class frmSKKSet
         If lstSearchFolder.SelectedIndex >= 0 Then
             If lstSearchFolder.SelectedIndex > 0 Then
                 Dim bolListIndex As Int64 = lstSearchFolder.SelectedIndex
-                Dim strDat As String = txtSearchFolder.Text
+                Dim strDat As String = lstSearchFolder.SelectedItem
                 lstSearchFolder.Items.RemoveAt(lstSearchFolder.SelectedIndex)
                 lstSearchFolder.Items.Insert(CInt(bolListIndex - 1), strDat)
                 ' Reselecting at the new index re-runs the selection handler, which refreshes the
@@ -649,7 +649,7 @@ Public Class frmSKKSet
         If lstSearchExtention.SelectedIndex >= 0 Then
             If lstSearchExtention.SelectedIndex > 0 Then
                 Dim bolListIndex As Int64 = lstSearchExtention.SelectedIndex
-                Dim strDat As String = txtSearchExtention.Text
+                Dim strDat As String = lstSearchExtention.SelectedItem
                 lstSearchExtention.Items.RemoveAt(lstSearchExtention.SelectedIndex)
                 lstSearchExtention.Items.Insert(CInt(bolListIndex - 1), strDat)
                 lstSearchExtention.SelectedIndex = CInt(bolListIndex - 1)
@@ -660,7 +660,7 @@ Public Class frmSKKSet
         If lstSearchFolder.SelectedIndex >= 0 Then
             If lstSearchFolder.SelectedIndex < (lstSearchFolder.Items.Count - 1) Then
                 Dim bolListIndex As Int64 = lstSearchFolder.SelectedIndex
-                Dim strDat As String = txtSearchFolder.Text
+                Dim strDat As String = lstSearchFolder.SelectedItem
                 lstSearchFolder.Items.RemoveAt(lstSearchFolder.SelectedIndex)
                 lstSearchFolder.Items.Insert(CInt(bolListIndex + 1), strDat)
                 ' Reselecting at the new index re-runs the selection handler, which refreshes the
@@ -674,7 +674,7 @@ Public Class frmSKKSet
         If lstSearchExtention.SelectedIndex >= 0 Then
             If lstSearchExtention.SelectedIndex < (lstSearchExtention.Items.Count - 1) Then
                 Dim bolListIndex As Int64 = lstSearchExtention.SelectedIndex
-                Dim strDat As String = txtSearchExtention.Text
+                Dim strDat As String = lstSearchExtention.SelectedItem
                 lstSearchExtention.Items.RemoveAt(lstSearchExtention.SelectedIndex)
                 lstSearchExtention.Items.Insert(CInt(bolListIndex + 1), strDat)
                 lstSearchExtention.SelectedIndex = CInt(bolListIndex + 1)
