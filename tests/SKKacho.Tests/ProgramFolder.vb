@@ -3,7 +3,7 @@ Imports SKKacho
 
 ''' <summary>
 ''' The program folder (where SKKacho.exe lies) and the work folders of the tests: each test
-''' starts from a program folder with no SKKacho.cfg and no profile.
+''' starts from a program folder with no SKKacho.cfg and no profile, and no work folder left.
 ''' </summary>
 Friend Module ProgramFolder
 
@@ -12,6 +12,9 @@ Friend Module ProgramFolder
     Public Sub Reset()
         For Each f In Directory.GetFiles(AppDir, "*.ini").Concat({Path.Combine(AppDir, "SKKacho.cfg")})
             File.Delete(f)
+        Next
+        For Each d In Directory.GetDirectories(Path.GetTempPath(), "skk-*")
+            Directory.Delete(d, True)
         Next
     End Sub
 
