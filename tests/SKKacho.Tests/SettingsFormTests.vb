@@ -4,10 +4,11 @@ Imports SKKacho
 <Collection("program folder")>
 Public Class SettingsFormTests
 
-    Private ReadOnly pics As String = NewFolder("a.jpg", "b.txt")
+    Private ReadOnly pics As String
 
     Public Sub New()
         ProgramFolder.Reset()
+        pics = NewFolder("a.jpg", "b.txt")
         WriteProfile("pics", pics, {pics}, {"jpg"})
     End Sub
 
