@@ -206,12 +206,12 @@ Public Class frmSKKMain
 
 	Private Sub SetGridEmpty(ByVal bolEmpty As Boolean)
 
-		' Mono's DataGrid (not .NET's) fails while it has no row: its check column starts as if it
-		' were editing row 0, so ending that edit when the grid loses focus throws
-		' IndexOutOfRangeException, and the current cell that it moves to while the first row is
-		' being added throws the same way and then never moves again. So while the grid is empty
-		' the check column edits no row and the current cell stays where it is. On .NET these
-		' fields do not exist and nothing is set.
+		' Mono's DataGrid (not .NET's) fails while it has no row: its check column still edits a
+		' row that is not there (row 0 from the start, or the last row removed), so ending that
+		' edit when the grid loses focus throws IndexOutOfRangeException, and the current cell
+		' that it moves to while the first row is being added throws the same way and then never
+		' moves again. So while the grid is empty the check column edits no row and the current
+		' cell stays where it is. On .NET these fields do not exist and nothing is set.
 		Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 		If bolEmpty = True Then
 			GetType(DataGridBoolColumn).GetField("editing_row", flags)?.SetValue(DataGridBoolColumn1, -1)
