@@ -211,10 +211,17 @@ Public Class frmSKKMain
 		' edit when the grid loses focus throws IndexOutOfRangeException, and the current cell
 		' that it moves to while the first row is being added throws the same way and then never
 		' moves again. So while the grid is empty the check column edits no row and the current
-		' cell stays where it is. On .NET these fields do not exist and nothing is set.
+		' cell stays where it is. Rows removed from under the current row, with other rows left,
+		' leave the current cell and the check column's edit on a row that is gone, with the same
+		' results; then the current cell moves to the last row left, as on .NET, and the check
+		' column edits no row. On .NET these fields do not exist and nothing is set.
 		Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 		If bolEmpty = True Then
 			GetType(DataGridBoolColumn).GetField("editing_row", flags)?.SetValue(DataGridBoolColumn1, -1)
+		ElseIf DataGrid1.CurrentRowIndex >= DataTable1.Rows.Count Then
+			GetType(DataGridBoolColumn).GetField("editing_row", flags)?.SetValue(DataGridBoolColumn1, -1)
+			GetType(DataGrid).GetField("current_cell", flags)?.SetValue(DataGrid1, _
+				New DataGridCell(DataTable1.Rows.Count - 1, DataGrid1.CurrentCell.ColumnNumber))
 		End If
 		GetType(DataGrid).GetField("setting_current_cell", flags)?.SetValue(DataGrid1, bolEmpty)
 
@@ -305,6 +312,7 @@ Public Class frmSKKMain
 			mnuSelAll.Enabled = True
 			cmdSelNotAll.Enabled = True
 			mnuSelNotAll.Enabled = True
+			Call SetGridEmpty(False)
 		Else
 			cmbExtSel.Enabled = False
 			cmdSelAll.Enabled = False
