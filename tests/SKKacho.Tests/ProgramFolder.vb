@@ -68,6 +68,11 @@ Friend Module ProgramFolder
         Return main.DataTable1.Rows.Cast(Of Data.DataRow)().Select(Function(r) String.Join("|", r("colstrFileName"), r("colstrFileExt"), r("colstrFileSize"), r("colstrPathName"))).OrderBy(Function(x) x, StringComparer.Ordinal).ToList()
     End Function
 
+    ''' <summary>The names of the rows, in the grid's order.</summary>
+    Public Function RowNames(ByVal main As frmSKKMain) As List(Of String)
+        Return main.DataTable1.Rows.Cast(Of Data.DataRow)().Select(Function(r) CStr(r("colstrFileName"))).ToList()
+    End Function
+
     ''' <summary>The names of the checked rows, sorted.</summary>
     Public Function Checked(ByVal main As frmSKKMain) As List(Of String)
         Return main.DataTable1.Rows.Cast(Of Data.DataRow)().Where(Function(r) CBool(r("colbolCheck"))).Select(Function(r) CStr(r("colstrFileName"))).OrderBy(Function(x) x, StringComparer.Ordinal).ToList()

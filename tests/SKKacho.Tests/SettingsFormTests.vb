@@ -158,7 +158,7 @@ Public Class SettingsFormTests
     Public Sub ApplyOkAndCancelDecideWhatIsWrittenAndSearched()
         Using main = OpenMain(Nothing)
             Search(main)
-            Assert.Equal({"a.jpg"}, main.DataTable1.Rows.Cast(Of Data.DataRow)().Select(Function(r) CStr(r("colstrFileName"))))
+            Assert.Equal({"a.jpg"}, RowNames(main))
             File.WriteAllText(Path.Combine(AppDir, "SKKacho.cfg"), "PROCPRIO=Idle" & vbCrLf & "STARTINI=other.ini" & vbCrLf)
 
             Using settings = OpenSettings()
@@ -174,7 +174,7 @@ Public Class SettingsFormTests
                 main.mnuSettei.PerformClick()
             End Using
             Search(main)
-            Assert.Equal({"b.txt"}, main.DataTable1.Rows.Cast(Of Data.DataRow)().Select(Function(r) CStr(r("colstrFileName"))))
+            Assert.Equal({"b.txt"}, RowNames(main))
         End Using
 
         Dim before = Ini("pics")
