@@ -297,7 +297,8 @@ Public Class frmSKKMain
 		End While
 		FileClose(1)
 
-		strConfigFileName = Strings.Left(strConfigFile, Len(strConfigFile) - 4)
+		' A cfg without STARTINI names no profile, and none is selected.
+		strConfigFileName = Strings.Left(strConfigFile, Math.Max(Len(strConfigFile) - 4, 0))
 		Call SetcmbSetteiSelect(strConfigFileName)
 
 	End Sub
@@ -477,7 +478,7 @@ Public Class frmSKKMain
 								While bolResult = False
 									lngCnt += 1
 									strNewFolder = RTrim(folder) & "(" & lngCnt & ")"
-									If System.IO.File.Exists(strNewFolder) = False Then
+									If System.IO.Directory.Exists(strNewFolder) = False And System.IO.File.Exists(strNewFolder) = False Then
 										bolResult = True
 									End If
 								End While
@@ -485,7 +486,7 @@ Public Class frmSKKMain
 								' When the trimmed name is free, the folder goes through the
 								' numbered name and then to the trimmed name. Otherwise it keeps
 								' the numbered name.
-								If System.IO.File.Exists(RTrim(folder)) = False Then
+								If System.IO.Directory.Exists(RTrim(folder)) = False And System.IO.File.Exists(RTrim(folder)) = False Then
 									System.IO.Directory.Move(folder, strNewFolder)
 									System.IO.Directory.Move(strNewFolder, RTrim(folder))
 									folder = RTrim(folder)
@@ -826,6 +827,14 @@ Public Class frmSKKMain
 	Private Sub mnuFileDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileDelete.Click
 		Call SubFileDelete()
 	End Sub
+
+	Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
+		' The Delete key in the extension box edits its text; elsewhere it is mnuFileDelete's shortcut.
+		If keyData = Keys.Delete And cmbExtSel.ContainsFocus Then
+			Return False
+		End If
+		Return MyBase.ProcessCmdKey(msg, keyData)
+	End Function
 
 	Private Sub mnuReadme_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReadme.Click
 		Process.Start(GetAppPath() & "\Readme.html")

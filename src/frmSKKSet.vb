@@ -66,8 +66,8 @@ Public Class frmSKKSet
         FileClose(1)
 
         ' Strips ".ini" so the name matches the combo entries, which are stored without the
-        ' extension.
-        strConfigFileName = Microsoft.VisualBasic.Left(strConfigFile, Len(strConfigFile) - 4)
+        ' extension. A cfg without STARTINI names no profile.
+        strConfigFileName = Microsoft.VisualBasic.Left(strConfigFile, Math.Max(Len(strConfigFile) - 4, 0))
 
         Call SetcmbSetteiSelect(strConfigFileName)
 
@@ -558,7 +558,7 @@ Public Class frmSKKSet
         Else
             If RTrim(txtSearchExtention.Text) <> "" Then
                 cmdUpdate.Enabled = True
-                lstSearchExtention.Items(lstSearchExtention.SelectedIndex) = Trim(txtSearchExtention.Text)
+                lstSearchExtention.Items(lstSearchExtention.SelectedIndex) = RTrim(txtSearchExtention.Text)
                 txtSearchExtention.Text = ""
             End If
         End If
@@ -817,7 +817,11 @@ Public Class frmSKKSet
     End Sub
 
     Private Sub lstSearchFolder_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstSearchFolder.DragDrop
-        ' Every dropped path is added, so several folders can be dropped at once.
-        lstSearchFolder.Items.AddRange(e.Data.GetData(DataFormats.FileDrop))
+        ' Every dropped path goes through the normal add path, so several folders can be dropped
+        ' at once and the duplicate and existence checks still apply.
+        For Each strDrop As String In e.Data.GetData(DataFormats.FileDrop)
+            txtSearchFolder.Text = strDrop
+            Call cmdSearchFolderAdd_Click(sender, e)
+        Next
     End Sub
 End Class

@@ -34,6 +34,14 @@ Public Class MainFormTests
             Assert.True(main.Visible)
             Assert.True(main.mnuStart.Enabled)
         End Using
+        ' A cfg without STARTINI starts with no profile chosen, until one is.
+        File.WriteAllText(Path.Combine(AppDir, "SKKacho.cfg"), "PROCPRIO=Normal" & vbCrLf)
+        Using main = OpenMain(seen)
+            Assert.Empty(seen)
+            Assert.Equal(-1, main.cmbSettei.SelectedIndex)
+            main.cmbSettei.Text = "pics"
+            Assert.Contains("STARTINI=pics.ini", Cfg())
+        End Using
     End Sub
 
     <Fact>
@@ -188,6 +196,12 @@ Public Class MainFormTests
             ClickCell(main.DataGrid1, 0, 1)
             ClickCell(main.DataGrid1, 1, 0)
             ClickCell(main.DataGrid1, 2, 0)
+            ' The Delete key in the extension box is left to the box and deletes no file.
+            main.cmbExtSel.Focus()
+            Using d As New Dialogs("No")
+                Assert.False(PressKey(main.cmbExtSel, Keys.Delete))
+                Assert.Empty(d.Seen)
+            End Using
             main.DataGrid1.Focus()
             Using d As New Dialogs("Yes")
                 main.mnuFileDelete.PerformClick()

@@ -92,6 +92,11 @@ Friend Module ProgramFolder
         GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
+    ''' <summary>A key pressed in a control, handed first to the shortcuts as the message loop does; True when one took it.</summary>
+    Public Function PressKey(ByVal target As Control, ByVal key As Keys) As Boolean
+        Return target.PreProcessMessage(Message.Create(target.Handle, &H100, New IntPtr(key), IntPtr.Zero))
+    End Function
+
     Public Function Cfg() As String
         Return File.ReadAllText(Path.Combine(AppDir, "SKKacho.cfg"))
     End Function

@@ -159,7 +159,7 @@ Public Class SettingsFormTests
         Using main = OpenMain(Nothing)
             Search(main)
             Assert.Equal({"a.jpg"}, RowNames(main))
-            File.WriteAllText(Path.Combine(AppDir, "SKKacho.cfg"), "PROCPRIO=Idle" & vbCrLf & "STARTINI=other.ini" & vbCrLf)
+            File.WriteAllText(Path.Combine(AppDir, "SKKacho.cfg"), "PROCPRIO=Idle" & vbCrLf)
 
             Using settings = OpenSettings()
                 settings.cmbSettei.SelectedItem = "pics"
