@@ -128,7 +128,7 @@ Public Class frmSKKSet
             Print(1, "< FOLDER START >" & vbCrLf)
             i = 0
             Do Until i = lstSearchFolder.Items.Count
-                Print(1, lstSearchFolder.Items(CInt(i)) & vbCrLf)
+                Print(1, lstSearchFolder.Items(i) & vbCrLf)
                 i = i + 1
             Loop
 
@@ -136,7 +136,7 @@ Public Class frmSKKSet
             Print(1, "< EXTENSION START >" & vbCrLf)
             i = 0
             Do Until i = lstSearchExtention.Items.Count
-                Print(1, lstSearchExtention.Items(CInt(i)) & vbCrLf)
+                Print(1, lstSearchExtention.Items(i) & vbCrLf)
                 i = i + 1
             Loop
 
@@ -160,7 +160,7 @@ Public Class frmSKKSet
                 cmbSettei.Items.Add(strNewSettei)
                 Call SetcmbSetteiSelect(strNewSettei)
             Else
-                MsgBox("既に存在するため、追加できません。" & vbCrLf & vbCrLf & "名前 = " & strNewSettei, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+                MsgBox("既に存在するため、追加できません。" & vbCrLf & vbCrLf & "名前 = " & strNewSettei, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
             End If
         End If
     End Sub
@@ -178,7 +178,7 @@ Public Class frmSKKSet
                     cmbSettei.Items.Add(strNewSettei)
                     Call SetcmbSetteiSelect(strNewSettei)
                 Else
-                    MsgBox("既に存在するため、変更できません。" & vbCrLf & vbCrLf & "名前 = " & strNewSettei, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+                    MsgBox("既に存在するため、変更できません。" & vbCrLf & vbCrLf & "名前 = " & strNewSettei, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
                 End If
             End If
 
@@ -196,7 +196,7 @@ Public Class frmSKKSet
                     cmbSettei.Items.Add(strNewSettei)
                     Call SetcmbSetteiSelect(strNewSettei)
                 Else
-                    MsgBox("既に存在するため、複写作成できません。" & vbCrLf & vbCrLf & "名前 = " & strNewSettei, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+                    MsgBox("既に存在するため、複写作成できません。" & vbCrLf & vbCrLf & "名前 = " & strNewSettei, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
                 End If
             End If
 
@@ -207,7 +207,7 @@ Public Class frmSKKSet
         If cmbSettei.SelectedIndex >= 0 Then
             Dim Ret As MsgBoxResult
 
-            Ret = MsgBox("削除します。" & vbCrLf & vbCrLf & "よろしいですか？", CType(MsgBoxStyle.YesNo + MsgBoxStyle.Information, MsgBoxStyle), "情報")
+            Ret = MsgBox("削除します。" & vbCrLf & vbCrLf & "よろしいですか？", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "情報")
             Select Case Ret
                 Case vbYes
                     ' Deletes the file first, then the list entry. SetcmbSetteiSelect("") matches
@@ -292,13 +292,13 @@ Public Class frmSKKSet
                             ' cmdSearchExtentionAdd stores them.
                             lstSearchFolder.Items.Add(Trim(strData))
                             SavelstSearchFolderCnt = SavelstSearchFolderCnt + 1
-                            ReDim Preserve SavelstSearchFolder(CInt(SavelstSearchFolderCnt))
-                            SavelstSearchFolder(CInt(SavelstSearchFolderCnt)) = Trim(strData)
+                            ReDim Preserve SavelstSearchFolder(SavelstSearchFolderCnt)
+                            SavelstSearchFolder(SavelstSearchFolderCnt) = Trim(strData)
                         ElseIf bolExtend = True Then
                             lstSearchExtention.Items.Add(RTrim(strData))
                             SavelstSearchExtentionCnt = SavelstSearchExtentionCnt + 1
-                            ReDim Preserve SavelstSearchExtention(CInt(SavelstSearchExtentionCnt))
-                            SavelstSearchExtention(CInt(SavelstSearchExtentionCnt)) = RTrim(strData)
+                            ReDim Preserve SavelstSearchExtention(SavelstSearchExtentionCnt)
+                            SavelstSearchExtention(SavelstSearchExtentionCnt) = RTrim(strData)
                         End If
                     End If
                 End If
@@ -364,8 +364,8 @@ Public Class frmSKKSet
         i = 0
         bolExist = False
         Do Until i = cmbSettei.Items.Count
-            If cmbSettei.Items(CInt(i)) = strSetteiName Then
-                cmbSettei.SelectedIndex = CInt(i)
+            If cmbSettei.Items(i) = strSetteiName Then
+                cmbSettei.SelectedIndex = i
                 bolExist = True
                 Exit Do
             End If
@@ -397,7 +397,7 @@ Public Class frmSKKSet
             Do Until i = lstSearchFolder.Items.Count
                 ' Compares screen entry i with saved slot i + 1, because the Save arrays are
                 ' 1-based.
-                If SavelstSearchFolder(CInt(i + 1)) <> lstSearchFolder.Items(CInt(i)) Then
+                If SavelstSearchFolder(i + 1) <> lstSearchFolder.Items(i) Then
                     bolChanged = True
                     Exit Do
                 End If
@@ -409,7 +409,7 @@ Public Class frmSKKSet
                 Else
                     i = 0
                     Do Until i = lstSearchExtention.Items.Count
-                        If SavelstSearchExtention(CInt(i + 1)) <> lstSearchExtention.Items(CInt(i)) Then
+                        If SavelstSearchExtention(i + 1) <> lstSearchExtention.Items(i) Then
                             bolChanged = True
                             Exit Do
                         End If
@@ -424,7 +424,7 @@ Public Class frmSKKSet
 
         If bolChanged = True Then
             Dim Ret As MsgBoxResult
-            Ret = MsgBox("変更された箇所があります。" & vbCrLf & vbCrLf & "変更を反映しますか？", CType(MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, MsgBoxStyle), "情報")
+            Ret = MsgBox("変更された箇所があります。" & vbCrLf & vbCrLf & "変更を反映しますか？", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Exclamation, "情報")
             Select Case Ret
                 Case vbYes
                     Call SetteiUpdate()
@@ -466,14 +466,14 @@ Public Class frmSKKSet
         Do Until i = lstSearchFolder.Items.Count
             ' Duplicates are matched ignoring case, so "C:\Data" and "c:\data" count as the same
             ' folder.
-            If StrConv(CType(lstSearchFolder.Items(CInt(i)), String), VbStrConv.Lowercase) = StrConv(Trim(txtSearchFolder.Text), VbStrConv.Lowercase) Then
+            If StrConv(lstSearchFolder.Items(i), VbStrConv.Lowercase) = StrConv(Trim(txtSearchFolder.Text), VbStrConv.Lowercase) Then
                 bolExist = True
                 Exit Do
             End If
             i = i + 1
         Loop
         If bolExist = True Then
-            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
         Else
             ' Only a folder that exists at the time of adding is accepted.
             If IO.Directory.Exists(Trim(txtSearchFolder.Text)) Then
@@ -481,7 +481,7 @@ Public Class frmSKKSet
                 lstSearchFolder.Items.Add(Trim(txtSearchFolder.Text))
                 txtSearchFolder.Text = ""
             Else
-                MsgBox("指定されているフォルダが見つからないため、追加できません。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+                MsgBox("指定されているフォルダが見つからないため、追加できません。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
             End If
         End If
         txtSearchFolder.Focus()
@@ -493,14 +493,14 @@ Public Class frmSKKSet
         bolExist = False
         i = 0
         Do Until i = lstSearchExtention.Items.Count
-            If StrConv(CType(lstSearchExtention.Items(CInt(i)), String), VbStrConv.Lowercase) = StrConv(RTrim(txtSearchExtention.Text), VbStrConv.Lowercase) Then
+            If StrConv(lstSearchExtention.Items(i), VbStrConv.Lowercase) = StrConv(RTrim(txtSearchExtention.Text), VbStrConv.Lowercase) Then
                 bolExist = True
                 Exit Do
             End If
             i = i + 1
         Loop
         If bolExist = True Then
-            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "拡張子 = " & txtSearchExtention.Text, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "拡張子 = " & txtSearchExtention.Text, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
         Else
             ' Blank input is ignored without a message.
             If RTrim(txtSearchExtention.Text) <> "" Then
@@ -519,14 +519,14 @@ Public Class frmSKKSet
         i = 0
         ' The check covers every entry, including the one selected for replacement.
         Do Until i = lstSearchFolder.Items.Count
-            If StrConv(CType(lstSearchFolder.Items(CInt(i)), String), VbStrConv.Lowercase) = StrConv(Trim(txtSearchFolder.Text), VbStrConv.Lowercase) Then
+            If StrConv(lstSearchFolder.Items(i), VbStrConv.Lowercase) = StrConv(Trim(txtSearchFolder.Text), VbStrConv.Lowercase) Then
                 bolExist = True
                 Exit Do
             End If
             i = i + 1
         Loop
         If bolExist = True Then
-            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
         Else
             If IO.Directory.Exists(Trim(txtSearchFolder.Text)) Then
                 cmdUpdate.Enabled = True
@@ -535,7 +535,7 @@ Public Class frmSKKSet
                 lstSearchFolder.Items(lstSearchFolder.SelectedIndex) = Trim(txtSearchFolder.Text)
                 txtSearchFolder.Text = ""
             Else
-                MsgBox("指定されているフォルダが見つからないため、追加できません。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+                MsgBox("指定されているフォルダが見つからないため、追加できません。" & vbCrLf & vbCrLf & "フォルダ = " & txtSearchFolder.Text, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
             End If
         End If
         txtSearchFolder.Focus()
@@ -547,14 +547,14 @@ Public Class frmSKKSet
         bolExist = False
         i = 0
         Do Until i = lstSearchExtention.Items.Count
-            If StrConv(CType(lstSearchExtention.Items(CInt(i)), String), VbStrConv.Lowercase) = StrConv(RTrim(txtSearchExtention.Text), VbStrConv.Lowercase) Then
+            If StrConv(lstSearchExtention.Items(i), VbStrConv.Lowercase) = StrConv(RTrim(txtSearchExtention.Text), VbStrConv.Lowercase) Then
                 bolExist = True
                 Exit Do
             End If
             i = i + 1
         Loop
         If bolExist = True Then
-            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "拡張子 = " & txtSearchExtention.Text, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "エラー")
+            MsgBox("既に設定されています。" & vbCrLf & vbCrLf & "拡張子 = " & txtSearchExtention.Text, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "エラー")
         Else
             If RTrim(txtSearchExtention.Text) <> "" Then
                 cmdUpdate.Enabled = True
@@ -637,10 +637,10 @@ Public Class frmSKKSet
                 Dim bolListIndex As Int64 = lstSearchFolder.SelectedIndex
                 Dim strDat As String = lstSearchFolder.SelectedItem
                 lstSearchFolder.Items.RemoveAt(lstSearchFolder.SelectedIndex)
-                lstSearchFolder.Items.Insert(CInt(bolListIndex - 1), strDat)
+                lstSearchFolder.Items.Insert(bolListIndex - 1, strDat)
                 ' Reselecting at the new index re-runs the selection handler, which refreshes the
                 ' Up and Down states for the new position.
-                lstSearchFolder.SelectedIndex = CInt(bolListIndex - 1)
+                lstSearchFolder.SelectedIndex = bolListIndex - 1
             End If
         End If
     End Sub
@@ -651,8 +651,8 @@ Public Class frmSKKSet
                 Dim bolListIndex As Int64 = lstSearchExtention.SelectedIndex
                 Dim strDat As String = lstSearchExtention.SelectedItem
                 lstSearchExtention.Items.RemoveAt(lstSearchExtention.SelectedIndex)
-                lstSearchExtention.Items.Insert(CInt(bolListIndex - 1), strDat)
-                lstSearchExtention.SelectedIndex = CInt(bolListIndex - 1)
+                lstSearchExtention.Items.Insert(bolListIndex - 1, strDat)
+                lstSearchExtention.SelectedIndex = bolListIndex - 1
             End If
         End If
     End Sub
@@ -662,10 +662,10 @@ Public Class frmSKKSet
                 Dim bolListIndex As Int64 = lstSearchFolder.SelectedIndex
                 Dim strDat As String = lstSearchFolder.SelectedItem
                 lstSearchFolder.Items.RemoveAt(lstSearchFolder.SelectedIndex)
-                lstSearchFolder.Items.Insert(CInt(bolListIndex + 1), strDat)
+                lstSearchFolder.Items.Insert(bolListIndex + 1, strDat)
                 ' Reselecting at the new index re-runs the selection handler, which refreshes the
                 ' Up and Down states for the new position.
-                lstSearchFolder.SelectedIndex = CInt(bolListIndex + 1)
+                lstSearchFolder.SelectedIndex = bolListIndex + 1
             End If
         End If
     End Sub
@@ -676,8 +676,8 @@ Public Class frmSKKSet
                 Dim bolListIndex As Int64 = lstSearchExtention.SelectedIndex
                 Dim strDat As String = lstSearchExtention.SelectedItem
                 lstSearchExtention.Items.RemoveAt(lstSearchExtention.SelectedIndex)
-                lstSearchExtention.Items.Insert(CInt(bolListIndex + 1), strDat)
-                lstSearchExtention.SelectedIndex = CInt(bolListIndex + 1)
+                lstSearchExtention.Items.Insert(bolListIndex + 1, strDat)
+                lstSearchExtention.SelectedIndex = bolListIndex + 1
             End If
         End If
     End Sub
@@ -697,7 +697,7 @@ Public Class frmSKKSet
             bolExist = False
             i = 0
             Do Until i = lstSearchFolder.Items.Count
-                If StrConv(CType(lstSearchFolder.Items(CInt(i)), String), VbStrConv.Lowercase) = StrConv(txtValue, VbStrConv.Lowercase) Then
+                If StrConv(lstSearchFolder.Items(i), VbStrConv.Lowercase) = StrConv(txtValue, VbStrConv.Lowercase) Then
                     bolExist = True
                     Exit Do
                 End If
@@ -732,7 +732,7 @@ Public Class frmSKKSet
             bolExist = False
             i = 0
             Do Until i = lstSearchExtention.Items.Count
-                If StrConv(CType(lstSearchExtention.Items(CInt(i)), String), VbStrConv.Lowercase) = StrConv(txtValue, VbStrConv.Lowercase) Then
+                If StrConv(lstSearchExtention.Items(i), VbStrConv.Lowercase) = StrConv(txtValue, VbStrConv.Lowercase) Then
                     bolExist = True
                     Exit Do
                 End If
