@@ -634,13 +634,13 @@ Public Class frmSKKSet
     Private Sub cmdSearchFolderUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearchFolderUp.Click
         If lstSearchFolder.SelectedIndex >= 0 Then
             If lstSearchFolder.SelectedIndex > 0 Then
-                Dim bolListIndex As Int64 = lstSearchFolder.SelectedIndex
+                Dim lngListIndex As Int64 = lstSearchFolder.SelectedIndex
                 Dim strDat As String = lstSearchFolder.SelectedItem
                 lstSearchFolder.Items.RemoveAt(lstSearchFolder.SelectedIndex)
-                lstSearchFolder.Items.Insert(bolListIndex - 1, strDat)
+                lstSearchFolder.Items.Insert(lngListIndex - 1, strDat)
                 ' Reselecting at the new index re-runs the selection handler, which refreshes the
                 ' Up and Down states for the new position.
-                lstSearchFolder.SelectedIndex = bolListIndex - 1
+                lstSearchFolder.SelectedIndex = lngListIndex - 1
             End If
         End If
     End Sub
@@ -648,24 +648,24 @@ Public Class frmSKKSet
     Private Sub cmdSearchExtentionUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearchExtentionUp.Click
         If lstSearchExtention.SelectedIndex >= 0 Then
             If lstSearchExtention.SelectedIndex > 0 Then
-                Dim bolListIndex As Int64 = lstSearchExtention.SelectedIndex
+                Dim lngListIndex As Int64 = lstSearchExtention.SelectedIndex
                 Dim strDat As String = lstSearchExtention.SelectedItem
                 lstSearchExtention.Items.RemoveAt(lstSearchExtention.SelectedIndex)
-                lstSearchExtention.Items.Insert(bolListIndex - 1, strDat)
-                lstSearchExtention.SelectedIndex = bolListIndex - 1
+                lstSearchExtention.Items.Insert(lngListIndex - 1, strDat)
+                lstSearchExtention.SelectedIndex = lngListIndex - 1
             End If
         End If
     End Sub
     Private Sub cmdSearchFolderDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearchFolderDown.Click
         If lstSearchFolder.SelectedIndex >= 0 Then
             If lstSearchFolder.SelectedIndex < (lstSearchFolder.Items.Count - 1) Then
-                Dim bolListIndex As Int64 = lstSearchFolder.SelectedIndex
+                Dim lngListIndex As Int64 = lstSearchFolder.SelectedIndex
                 Dim strDat As String = lstSearchFolder.SelectedItem
                 lstSearchFolder.Items.RemoveAt(lstSearchFolder.SelectedIndex)
-                lstSearchFolder.Items.Insert(bolListIndex + 1, strDat)
+                lstSearchFolder.Items.Insert(lngListIndex + 1, strDat)
                 ' Reselecting at the new index re-runs the selection handler, which refreshes the
                 ' Up and Down states for the new position.
-                lstSearchFolder.SelectedIndex = bolListIndex + 1
+                lstSearchFolder.SelectedIndex = lngListIndex + 1
             End If
         End If
     End Sub
@@ -673,11 +673,11 @@ Public Class frmSKKSet
     Private Sub cmdSearchExtentionDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearchExtentionDown.Click
         If lstSearchExtention.SelectedIndex >= 0 Then
             If lstSearchExtention.SelectedIndex < (lstSearchExtention.Items.Count - 1) Then
-                Dim bolListIndex As Int64 = lstSearchExtention.SelectedIndex
+                Dim lngListIndex As Int64 = lstSearchExtention.SelectedIndex
                 Dim strDat As String = lstSearchExtention.SelectedItem
                 lstSearchExtention.Items.RemoveAt(lstSearchExtention.SelectedIndex)
-                lstSearchExtention.Items.Insert(bolListIndex + 1, strDat)
-                lstSearchExtention.SelectedIndex = bolListIndex + 1
+                lstSearchExtention.Items.Insert(lngListIndex + 1, strDat)
+                lstSearchExtention.SelectedIndex = lngListIndex + 1
             End If
         End If
     End Sub
