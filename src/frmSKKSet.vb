@@ -147,8 +147,7 @@ Public Class frmSKKSet
     End Sub
 
     Private Sub cmdNewSettei_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNewSettei.Click
-        Dim strValue = InputBox("新しい名前を入力して下さい。", "新規作成", "")
-        Dim strNewSettei As String = Trim(strValue)
+        Dim strNewSettei As String = Trim(InputBox("新しい名前を入力して下さい。", "新規作成", ""))
         If strNewSettei <> "" Then
             ' An existing file is never overwritten. The new profile starts as an empty file and
             ' loads as blank settings.
@@ -167,8 +166,7 @@ Public Class frmSKKSet
 
     Private Sub cmdRenSettei_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRenSettei.Click
         If cmbSettei.SelectedIndex >= 0 Then
-            Dim strValue = InputBox("変更する名前を入力して下さい。", "名前の変更", cmbSettei.Text)
-            Dim strNewSettei As String = Trim(strValue)
+            Dim strNewSettei As String = Trim(InputBox("変更する名前を入力して下さい。", "名前の変更", cmbSettei.Text))
             If strNewSettei <> "" Then
                 If Not System.IO.File.Exists(frmSKKMain.GetAppPath() & "\" & strNewSettei & ".ini") Then
                     ' The file is renamed before the list changes. The old entry is removed and
@@ -187,8 +185,7 @@ Public Class frmSKKSet
 
     Private Sub cmdCopySettei_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopySettei.Click
         If cmbSettei.SelectedIndex >= 0 Then
-            Dim strValue = InputBox("複写先の名前を入力して下さい。", "複写作成", cmbSettei.Text)
-            Dim strNewSettei As String = Trim(strValue)
+            Dim strNewSettei As String = Trim(InputBox("複写先の名前を入力して下さい。", "複写作成", cmbSettei.Text))
             If strNewSettei <> "" Then
                 If Not System.IO.File.Exists(frmSKKMain.GetAppPath() & "\" & strNewSettei & ".ini") Then
                     ' The copy starts from the saved file, not from unsaved edits on screen.
