@@ -619,16 +619,16 @@ Public Class frmSKKMain
 	Private Sub SubOpenFile()
 
 		'選択行からファイルパス取得
-		Dim strFolder As String
+		Dim strFile As String
 		Dim GridCell As DataGridCell
 		Dim intRowNumber As Integer
 
 		GridCell = DataGrid1.CurrentCell
 		intRowNumber = GridCell.RowNumber
 		' Grid column 6 is colstrPathFileName, which is kept in a zero-width column.
-		strFolder = DataGrid1.Item(intRowNumber, 6)
+		strFile = DataGrid1.Item(intRowNumber, 6)
 
-		Process.Start(strFolder)
+		Process.Start(strFile)
 
 	End Sub
 
