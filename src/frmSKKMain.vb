@@ -556,7 +556,7 @@ Public Class frmSKKMain
 			' above.
 			If bolDeleteFolder = True Then
 
-				For Each strCntF In System.IO.Directory.GetDirectories(folder)
+				For Each dir In System.IO.Directory.GetDirectories(folder)
 					bolFindFile = True
 					Exit For
 				Next
