@@ -766,16 +766,16 @@ Public Class frmSKKMain
 
 		Dim lngGrdMAX As Long
 		Dim lngCntS As Long
-		Dim strExe As String
+		Dim strExtSel As String
 
 		lngGrdMAX = DataTable1.Rows.Count
 		If lngGrdMAX > 0 Then
 			lngCntS = 0
-			strExe = StrConv(RTrim(cmbExtSel.Text), VbStrConv.Lowercase)
+			strExtSel = StrConv(RTrim(cmbExtSel.Text), VbStrConv.Lowercase)
 			While lngCntS <> lngGrdMAX
 				' The combo text is lowered to match the stored extensions. For example, "JPG"
 				' selects rows whose extension is "jpg", and "全て" selects every row.
-				If Trim(cmbExtSel.Text) = "全て" Or DataTable1.Rows.Item(lngCntS).Item("colstrFileExt") = strExe Then
+				If Trim(cmbExtSel.Text) = "全て" Or DataTable1.Rows.Item(lngCntS).Item("colstrFileExt") = strExtSel Then
 					DataTable1.Rows.Item(lngCntS).Item("colbolCheck") = True
 				End If
 				lngCntS += 1
@@ -790,14 +790,14 @@ Public Class frmSKKMain
 
 		Dim lngGrdMAX As Long
 		Dim lngCntS As Long
-		Dim strExe As String
+		Dim strExtSel As String
 
 		lngGrdMAX = DataTable1.Rows.Count
 		If lngGrdMAX > 0 Then
 			lngCntS = 0
-			strExe = StrConv(RTrim(cmbExtSel.Text), VbStrConv.Lowercase)
+			strExtSel = StrConv(RTrim(cmbExtSel.Text), VbStrConv.Lowercase)
 			While lngCntS <> lngGrdMAX
-				If Trim(cmbExtSel.Text) = "全て" Or DataTable1.Rows.Item(lngCntS).Item("colstrFileExt") = strExe Then
+				If Trim(cmbExtSel.Text) = "全て" Or DataTable1.Rows.Item(lngCntS).Item("colstrFileExt") = strExtSel Then
 					DataTable1.Rows.Item(lngCntS).Item("colbolCheck") = False
 				End If
 				lngCntS += 1
